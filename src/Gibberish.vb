@@ -129,7 +129,7 @@ Public Class Gibberish
             undoString = xGibberishRTB.Text
 
             ' initialize the string to hold the result
-            newStr = String.Empty
+            newStr = Nothing
 
             ' Get the words of the text
             origText = xGibberishRTB.Text
@@ -141,9 +141,9 @@ Public Class Gibberish
                 Else    ' no special character, so just change it
                     word = SwapWord(word)
                 End If
-                ' An empty result means no word has been added yet, so no separating space goes in
-                ' front.
-                If newStr = String.Empty Then  ' is this the 1st word
+                ' Nothing means no piece has been added yet, so no separating space goes in front.
+                ' An empty first piece still counts, so leading spaces are kept.
+                If newStr Is Nothing Then  ' is this the 1st word
                     newStr = word
                 Else
                     newStr &= " " & word   ' add in the white space

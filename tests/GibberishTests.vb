@@ -63,9 +63,9 @@ Public Class GibberishTests
     <Fact>
     Public Sub ChangeWordsUsesDictionaryWordsKeepingCaseAndPunctuation()
         Using form As Gibberish = ShownForm()
-            TextBox(form).Text = "Hello world,  I don't." & vbLf & "extraordinarily"
+            TextBox(form).Text = "  Hello world,  I don't." & vbLf & "extraordinarily"
             ClickButton(form, "xChangeWordsButton")
-            Dim result As Match = Regex.Match(TextBox(form).Text, "^([A-Z][a-z]{4}) ([a-z]{5}),  [A-Z] ([a-z]{3})'[a-z]\.\nextraordinarily$")
+            Dim result As Match = Regex.Match(TextBox(form).Text, "^  ([A-Z][a-z]{4}) ([a-z]{5}),  [A-Z] ([a-z]{3})'[a-z]\.\nextraordinarily$")
             Assert.True(result.Success, TextBox(form).Text)
             For Each word As String In {result.Groups(1).Value.ToLower, result.Groups(2).Value, result.Groups(3).Value}
                 Assert.Contains(word, dictWords)
