@@ -20,7 +20,7 @@ Public Class Gibberish
     Dim undoString As String = String.Empty
     Dim rand As New Random
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Gibberish_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dictFile As String = Application.StartupPath & "\dict.txt"
         Dim dictString As String = String.Empty
 
