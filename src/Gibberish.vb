@@ -198,12 +198,12 @@ Public Class Gibberish
         If Char.IsUpper(character) Then    ' if Upper
             ' The upper bound of Next is exclusive, so 0 to 25 covers every letter. Any upper or
             ' lower case letter, including non-ASCII ones, is replaced by an ASCII letter.
-            Return Char.ToUpper(letterCharArray(rand.Next(0, 26)))  ' then pick a random upper case letter
+            Return Char.ToUpper(letterCharArray(rand.Next(0, letterCharArray.Length)))  ' then pick a random upper case letter
         ElseIf Char.IsLower(character) Then
-            Return letterCharArray(rand.Next(0, 26))  ' pick a random letter
+            Return letterCharArray(rand.Next(0, letterCharArray.Length))  ' pick a random letter
         ElseIf (New String(numberCharArray)).Contains(character) Then
             ' 0 to 9, one of the ten digits.
-            Return numberCharArray(rand.Next(0, 10))  ' pick a random number
+            Return numberCharArray(rand.Next(0, numberCharArray.Length))  ' pick a random number
         Else
             ' Spaces, line breaks and punctuation are left as they are, so the text keeps its
             ' layout.
