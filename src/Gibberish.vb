@@ -191,7 +191,7 @@ Public Class Gibberish
     ''' </summary>
     Private Function SplitWord(ByVal word As String, ByVal splitChar As Char) As String()
         ' split the word at the separator char
-        Return word.Split(splitChar.ToString.ToCharArray())
+        Return word.Split(splitChar)
     End Function
 
     Private Function SwapCharacters(ByVal character As Char) As Char
